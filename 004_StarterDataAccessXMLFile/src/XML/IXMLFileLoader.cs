@@ -1,0 +1,7 @@
+namespace StarterDataAccess.XMLFile.XML
+{
+    public interface IXMLFileLoader
+    {
+        string LoadFile();
+    }
+}

@@ -1,0 +1,642 @@
+Namespace Starter.Resources
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"), _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+Public Class PCDStarter
+    
+    Private Shared resourceMan As Global.System.Resources.ResourceManager
+    
+    Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+    
+    <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
+    Friend Sub New()
+        MyBase.New
+    End Sub
+    
+    <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Public Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+        Get
+            If Object.ReferenceEquals(resourceMan, Nothing) Then
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("StarterPresentation.Localization.PCDStarter", GetType(PCDStarter).Assembly)
+                resourceMan = temp
+            End If
+            Return resourceMan
+        End Get
+    End Property
+    
+    <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Public Shared Property Culture() As Global.System.Globalization.CultureInfo
+        Get
+            Return resourceCulture
+        End Get
+        Set
+            resourceCulture = value
+        End Set
+    End Property
+    
+    Public Shared ReadOnly Property AllProcessors() As String
+        Get
+            Return ResourceManager.GetString("AllProcessors", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property AnchorAusStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("AnchorAusStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property AnchorEinStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("AnchorEinStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property AnchorStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("AnchorStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property AusschneidenToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("AusschneidenToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property BrazilToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("BrazilToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property btnCloseText() As String
+        Get
+            Return ResourceManager.GetString("btnCloseText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property btnLaunchText() As String
+        Get
+            Return ResourceManager.GetString("btnLaunchText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ButtonAbbruchContent() As String
+        Get
+            Return ResourceManager.GetString("ButtonAbbruchContent", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ColorPickerWindowTitle() As String
+        Get
+            Return ResourceManager.GetString("ColorPickerWindowTitle", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property DeutschToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("DeutschToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property EinfügenToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("EinfügenToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property EnglishToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("EnglishToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ErrorText() As String
+        Get
+            Return ResourceManager.GetString("ErrorText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property EspaniolaToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("EspaniolaToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property FarbnameOderHexText() As String
+        Get
+            Return ResourceManager.GetString("FarbnameOderHexText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property fileDialogAllFiles() As String
+        Get
+            Return ResourceManager.GetString("fileDialogAllFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property fileDialogExecutableFiles() As String
+        Get
+            Return ResourceManager.GetString("fileDialogExecutableFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property FileDoesntExist() As String
+        Get
+            Return ResourceManager.GetString("FileDoesntExist", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property filterExecutableFileDialog() As String
+        Get
+            Return ResourceManager.GetString("filterExecutableFileDialog", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property filterFileDialog() As String
+        Get
+            Return ResourceManager.GetString("filterFileDialog", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property filterShellCommandFileDialog() As String
+        Get
+            Return ResourceManager.GetString("filterShellCommandFileDialog", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property FolderDoesntExist() As String
+        Get
+            Return ResourceManager.GetString("FolderDoesntExist", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property frmMainText() As String
+        Get
+            Return ResourceManager.GetString("frmMainText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property frmSetupPCVDVersionText() As String
+        Get
+            Return ResourceManager.GetString("frmSetupPCVDVersionText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property HilfeToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("HilfeToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property HilfeToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("HilfeToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property IsItSaveToCloseThisPCDInstance() As String
+        Get
+            Return ResourceManager.GetString("IsItSaveToCloseThisPCDInstance", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ItalianToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("ItalianToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property KeineStandardDateiVerwendenToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("KeineStandardDateiVerwendenToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property KopierenToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("KopierenToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property LogfileToolStripMenuItem() As String
+        Get
+            Return ResourceManager.GetString("LogfileToolStripMenuItem", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property LöschenToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("LöschenToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property MenuItemColorToolHeader() As String
+        Get
+            Return ResourceManager.GetString("MenuItemColorToolHeader", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property MenuItemSettingsEditorHeader() As String
+        Get
+            Return ResourceManager.GetString("MenuItemSettingsEditorHeader", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property MoveLeftToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("MoveLeftToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property MoveRightToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("MoveRightToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property NeuToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("NeuToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property NurMitgliederDerAdministratorGruppe() As String
+        Get
+            Return ResourceManager.GetString("NurMitgliederDerAdministratorGruppe", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ÖffnenToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("ÖffnenToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property OpenLogfileFolderToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("OpenLogfileFolderToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property OpenLogfileToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("OpenLogfileToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ProcessorAffinity_Description_1() As String
+        Get
+            Return ResourceManager.GetString("ProcessorAffinity.Description_1", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ProcessorAffinity_Description_2() As String
+        Get
+            Return ResourceManager.GetString("ProcessorAffinity.Description_2", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ProcessorAffinity_Title() As String
+        Get
+            Return ResourceManager.GetString("ProcessorAffinity.Title", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property Processors() As String
+        Get
+            Return ResourceManager.GetString("Processors", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCaptionCopyUserFiles() As String
+        Get
+            Return ResourceManager.GetString("sCaptionCopyUserFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCaptionsErrorStartingPCD() As String
+        Get
+            Return ResourceManager.GetString("sCaptionsErrorStartingPCD", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCbx_PrePCDMIS_ForTheTerminationOfTheShellCommands() As String
+        Get
+            Return ResourceManager.GetString("sCbx_PrePCDMIS_ForTheTerminationOfTheShellCommands", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCbx_PrePCDMIS_Milliseconds() As String
+        Get
+            Return ResourceManager.GetString("sCbx_PrePCDMIS_Milliseconds", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCbx_PrePCDMIS_Unlimited() As String
+        Get
+            Return ResourceManager.GetString("sCbx_PrePCDMIS_Unlimited", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sCbx_PrePCDMIS_Wait() As String
+        Get
+            Return ResourceManager.GetString("sCbx_PrePCDMIS_Wait", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorBefehlzeile() As String
+        Get
+            Return ResourceManager.GetString("sErrorBefehlzeile", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorCopyUserFiles() As String
+        Get
+            Return ResourceManager.GetString("sErrorCopyUserFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorInBefehlszeilenDatei() As String
+        Get
+            Return ResourceManager.GetString("sErrorInBefehlszeilenDatei", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorPCDIsRunningAlready() As String
+        Get
+            Return ResourceManager.GetString("sErrorPCDIsRunningAlready", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorPCDLRNEXE() As String
+        Get
+            Return ResourceManager.GetString("sErrorPCDLRNEXE", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorRegistryKeyDoesntExist() As String
+        Get
+            Return ResourceManager.GetString("sErrorRegistryKeyDoesntExist", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorSchreibenRegistry() As String
+        Get
+            Return ResourceManager.GetString("sErrorSchreibenRegistry", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorSchreibenRegistryCaption() As String
+        Get
+            Return ResourceManager.GetString("sErrorSchreibenRegistryCaption", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sErrorStartingPCD() As String
+        Get
+            Return ResourceManager.GetString("sErrorStartingPCD", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property SetupToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("SetupToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property SetupVersionsToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("SetupVersionsToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sFromCopyUserFiles() As String
+        Get
+            Return ResourceManager.GetString("sFromCopyUserFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sMsgFehlerBeimLesenStandarddatei_DieDatei() As String
+        Get
+            Return ResourceManager.GetString("sMsgFehlerBeimLesenStandarddatei_DieDatei", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sMsgFehlerBeimLesenStandarddatei_Fehler() As String
+        Get
+            Return ResourceManager.GetString("sMsgFehlerBeimLesenStandarddatei_Fehler", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sMsgFehlerBeimLesenStandarddatei_KannNicht() As String
+        Get
+            Return ResourceManager.GetString("sMsgFehlerBeimLesenStandarddatei_KannNicht", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sMsgFehlerBeimLesenStandarddatei_LesenWirdDeaktiviert() As String
+        Get
+            Return ResourceManager.GetString("sMsgFehlerBeimLesenStandarddatei_LesenWirdDeaktiviert", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sMsgZumBenutzenDerStandardDateiMenueintragselektieren() As String
+        Get
+            Return ResourceManager.GetString("sMsgZumBenutzenDerStandardDateiMenueintragselektieren", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sPCDMISIsLaunchingPleaseWait() As String
+        Get
+            Return ResourceManager.GetString("sPCDMISIsLaunchingPleaseWait", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property SpeichernToolStripButton() As String
+        Get
+            Return ResourceManager.GetString("SpeichernToolStripButton", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property SpracheToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("SpracheToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property StandardDateiFestlegenToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("StandardDateiFestlegenToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property StandardDateiStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("StandardDateiStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property StandardDateiVerwendenToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("StandardDateiVerwendenToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sToCopyUserFiles() As String
+        Get
+            Return ResourceManager.GetString("sToCopyUserFiles", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property sUnzulässigeEXE() As String
+        Get
+            Return ResourceManager.GetString("sUnzulässigeEXE", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property TschechischToolStripMenuItemText() As String
+        Get
+            Return ResourceManager.GetString("TschechischToolStripMenuItemText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDlblStartupOptionsText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDlblStartupOptionsText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDValidatingTabPage() As String
+        Get
+            Return ResourceManager.GetString("ucPCDValidatingTabPage", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersion_gbx_DestinationFolder_Text() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersion.gbx_DestinationFolder_Text", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionbtnBrowse() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionbtnBrowse", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionGroupBox_DirectoriesText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionGroupBox_DirectoriesText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblInstallDirText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblInstallDirText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblPPDirText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblPPDirText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblProbeDirText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblProbeDirText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblSettingsDirText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblSettingsDirText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblShellCommandFileText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblShellCommandFileText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblSubProgDirText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblSubProgDirText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionlblVersionNameText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionlblVersionNameText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionPCDLRNEXEFileDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionPCDLRNEXEFileDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionPPDirFolderDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionPPDirFolderDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionProbeDirFolderDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionProbeDirFolderDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionSettingsDirFolderDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionSettingsDirFolderDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionShellCommandFileDirFolderDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionShellCommandFileDirFolderDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersionSubProgDirFolderDialogDescription() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersionSubProgDirFolderDialogDescription", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property ucPCDVersiontbxNeueVersionText() As String
+        Get
+            Return ResourceManager.GetString("ucPCDVersiontbxNeueVersionText", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property XceedColorPicker_Advanced() As String
+        Get
+            Return ResourceManager.GetString("XceedColorPicker_Advanced", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property XceedColorPicker_StandardFarben() As String
+        Get
+            Return ResourceManager.GetString("XceedColorPicker_StandardFarben", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property XceedColorPicker_Standart() As String
+        Get
+            Return ResourceManager.GetString("XceedColorPicker_Standart", resourceCulture)
+        End Get
+    End Property
+    
+    Public Shared ReadOnly Property XceedColorPicker_VerfügbareFarben() As String
+        Get
+            Return ResourceManager.GetString("XceedColorPicker_VerfügbareFarben", resourceCulture)
+        End Get
+    End Property
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+''' <summary>
+''' No access modifier, so it is Friend and usable only within this assembly.
+''' </summary>
+Class UcSetupVersionsToolbar
+End Class
