@@ -22,20 +22,27 @@ Imports System.Windows.Forms
 	''' and the old one is deleted. Returns the new path even when neither file exists.
 	''' </summary>
 	Public Shared Function GetFilename() As String
+		Return GetFilename("SOLLETIXStarterSettings.Settingsxml", "StarterSettings.Settingsxml")
+	End Function
+	''' <summary>
+	''' Shared with PCDVersions.GetFilename: the file's old name in the old folder and its new
+	''' name in the new folder.
+	''' </summary>
+	Friend Shared Function GetFilename(oldFileName As String, newFileName As String) As String
 		Dim caption As String = String.Format("{0} - {1}",
 											  "PCDVersions",
 											  "GetFilename")
 		Try
 			Dim tempPCDVersionXMLFile = New FileInfo(
-				String.Format("{0}\Contoso Instruments\SOLLETIX Starter\SOLLETIXStarterSettings.Settingsxml",
-							  Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
+				String.Format("{0}\Contoso Instruments\SOLLETIX Starter\{1}",
+							  Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), oldFileName)
 							  )
 			Dim tempPCDVersionDirectoryInfo As New DirectoryInfo(
 				String.Format("{0}\Contoso\Starter",
 							  Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
 							  )
-			Dim tempPCDVersionXMLFilename As String = String.Format("{0}\StarterSettings.Settingsxml",
-															  tempPCDVersionDirectoryInfo.FullName)
+			Dim tempPCDVersionXMLFilename As String = String.Format("{0}\{1}",
+															  tempPCDVersionDirectoryInfo.FullName, newFileName)
 			Dim newTempPCDVersionFileInfo = New FileInfo(tempPCDVersionXMLFilename)
 			If newTempPCDVersionFileInfo.Exists Then
 				If tempPCDVersionXMLFile.Exists Then
