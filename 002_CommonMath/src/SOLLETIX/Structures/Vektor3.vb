@@ -327,7 +327,7 @@ Namespace SOLLETIX.Structures
             ' Only the sign of the dot ratio survives the final Normalize. The result points along
             ' A or against A, and W's length along A is lost. Example: W = (1,1,0), A = (2,0,0)
             ' gives 2/4 * A = (1,0,0). A zero-length A divides by zero.
-            Dim pV As SOLLETIX.Vektor3 = (((SOLLETIX.Vektor3.ScalarProdukt(W, A)) / (System.Math.Pow(SOLLETIX.Vektor3.Betrag(A), 2.0R))) * A).Normalize()
+            Dim pV As SOLLETIX.Vektor3 = (((Vektor3.ScalarProdukt(W, A)) / (System.Math.Pow(Vektor3.Betrag(A), 2.0R))) * A).Normalize()
             Return pV
         End Function
 
