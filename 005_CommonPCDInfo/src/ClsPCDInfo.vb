@@ -360,3 +360,101 @@ Public Class ClsSettingsHandlerWrapped
 	#End Region 'Obsolete?
 
 End Class
+
+''' <summary>
+''' One installed PC-DMIS, named by the full path of its pcdlrn.exe: the path that a version keeps
+''' as InstallDir and that COM registers as its local server. The file version and all that is
+''' read from it are read when asked for, so a missing file throws only then.
+''' </summary>
+Public Class ClsPCDInfo
+
+	Private Const ConstExecutableName As String = "pcdlrn.exe"
+
+	Public Sub New()
+	End Sub
+
+	Public Sub New(ByVal _PcdExecutable As String)
+		PcdExecutable = _PcdExecutable
+	End Sub
+
+	''' <summary> Full path of pcdlrn.exe </summary>
+	Public ReadOnly Property PcdExecutable As String
+
+	Public ReadOnly Property PcdFileVersionInfo As FileVersionInfo
+		Get
+			Return FileVersionInfo.GetVersionInfo(PcdExecutable)
+		End Get
+	End Property
+
+	''' <summary> Like 2023.1, or 2025 where the minor part is 0 </summary>
+	Private ReadOnly Property PcdVersionString As String
+		Get
+			With PcdFileVersionInfo
+				Return If(.FileMinorPart = 0, $"{ .FileMajorPart}", $"{ .FileMajorPart}.{ .FileMinorPart}")
+			End With
+		End Get
+	End Property
+
+	Public ReadOnly Property PCDDisplayName As String
+		Get
+			Return $"PC-DMIS {PcdVersionString}"
+		End Get
+	End Property
+
+	''' <summary> The version's user settings in the user's data folder, like ...\LANTALIA\PcdmisUserData\2023.1\UserSettings.json </summary>
+	Public ReadOnly Property PcdUserSettingsJSONFile As String
+		Get
+			Return $"{Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)}\LANTALIA\PcdmisUserData\{PcdVersionString}\UserSettings.json"
+		End Get
+	End Property
+
+	''' <summary>
+	''' Every read loads the version's settings files anew into the Shared lists, so they belong to
+	''' this version even when another version was read in between.
+	''' </summary>
+	Public ReadOnly Property WSettingsHandler As ClsSettingsHandlerWrapped
+		Get
+			Return New ClsSettingsHandlerWrapped(Me)
+		End Get
+	End Property
+
+	''' <summary>
+	''' The pcdlrn.exe files registered as COM local servers (LocalServer32 of every CLSID), each
+	''' once, that exist and carry a file version. Reading every CLSID takes a while.
+	''' </summary>
+	Public Function AllInstalledValidPcdVersions() As IEnumerable(Of String)
+		Dim strReturnList As New List(Of String)
+
+		Using clsidKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID")
+			If clsidKey Is Nothing Then Return strReturnList
+
+			For Each clsid As String In clsidKey.GetSubKeyNames()
+				Using serverKey = clsidKey.OpenSubKey($"{clsid}\LocalServer32")
+					' Like: "C:\Program Files\PC-DMIS\pcdlrn.exe" /Automation
+					Dim command As String = TryCast(serverKey?.GetValue(""), String)
+					Dim position As Integer = If(command Is Nothing, -1, command.IndexOf(ConstExecutableName, StringComparison.OrdinalIgnoreCase))
+					If position < 0 Then Continue For
+
+					Dim pcdExecutable As String = command.Substring(0, position + ConstExecutableName.Length).TrimStart(""""c)
+					If Not strReturnList.Contains(pcdExecutable, StringComparer.OrdinalIgnoreCase) AndAlso IsValidPcdExecutable(pcdExecutable) Then
+						strReturnList.Add(pcdExecutable)
+					End If
+				End Using
+			Next
+		End Using
+
+		Return strReturnList
+	End Function
+
+	''' <summary> Removes the entries whose pcdlrn.exe is missing or carries no file version </summary>
+	Public Sub AllInstalledValidPcdVersions(ByVal _PcdInfos As ObjectModel.ObservableCollection(Of ClsPCDInfo))
+		For Each pcdInfo As ClsPCDInfo In _PcdInfos.ToList()
+			If Not IsValidPcdExecutable(pcdInfo.PcdExecutable) Then _PcdInfos.Remove(pcdInfo)
+		Next
+	End Sub
+
+	Private Shared Function IsValidPcdExecutable(ByVal _PcdExecutable As String) As Boolean
+		Return File.Exists(_PcdExecutable) AndAlso FileVersionInfo.GetVersionInfo(_PcdExecutable).FileMajorPart <> 0
+	End Function
+
+End Class
