@@ -502,6 +502,12 @@ Partial Public Class ResourceCSVConverter
         End Get
     End Property
 
+    Public Shared ReadOnly Property ExportToIXVIVANIpp_ToolTip() As String
+        Get
+            Return ResourceManager.GetString("ExportToIXVIVANIpp.ToolTip", resourceCulture)
+        End Get
+    End Property
+
     Public Shared ReadOnly Property ExportToXYZFiles_ToolTip() As String
         Get
             Return ResourceManager.GetString("ExportToXYZFiles.ToolTip", resourceCulture)

@@ -577,6 +577,30 @@ Namespace CSVKonverter.Resources
             End Get
         End Property
 
+        Public Shared ReadOnly Property SaveAsDialog_IXVIVANIppDatei_Filter() As String
+            Get
+                Return ResourceManager.GetString("SaveAsDialog_IXVIVANIppDatei.Filter", resourceCulture)
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property SaveAsDialog_IXVIVANIppDatei_Title() As String
+            Get
+                Return ResourceManager.GetString("SaveAsDialog_IXVIVANIppDatei.Title", resourceCulture)
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property SaveAsDialog_IXVIVANIppDMSDatei_Filter() As String
+            Get
+                Return ResourceManager.GetString("SaveAsDialog_IXVIVANIppDMSDatei.Filter", resourceCulture)
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property SaveAsDialog_IXVIVANIppDMSDatei_Title() As String
+            Get
+                Return ResourceManager.GetString("SaveAsDialog_IXVIVANIppDMSDatei.Title", resourceCulture)
+            End Get
+        End Property
+
         Public Shared ReadOnly Property SaveAsDialog_SelectFUMFile_Filter() As String
             Get
                 Return ResourceManager.GetString("SaveAsDialog_SelectFUMFile.Filter", resourceCulture)
