@@ -507,7 +507,7 @@ Public Class PCDVersionView
     End Sub
 
     Private Sub CommandAssignProbeFolder_Executed(param As Object)
-        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionsView).Name, NameOf(CommandAssignProbeFolder))
+        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionView).Name, NameOf(CommandAssignProbeFolder))
         Try
             Dim mFbd As New Ookii.Dialogs.Wpf.VistaFolderBrowserDialog()
             Dim mMsg As String = Localize.FileDialog.TitleSelectProbeFolder
@@ -545,7 +545,7 @@ Public Class PCDVersionView
     End Sub
 
     Private Sub CommandAssignMessprogrammFolder_Executed(param As Object)
-        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionsView).Name, NameOf(CommandAssignMessprogrammFolder))
+        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionView).Name, NameOf(CommandAssignMessprogrammFolder))
         Try
             Dim mFbd As New Ookii.Dialogs.Wpf.VistaFolderBrowserDialog()
             Dim mMsg As String = Localize.FileDialog.TitleSelectMessprogrammFolder
@@ -579,7 +579,7 @@ Public Class PCDVersionView
     End Sub
 
     Private Sub CommandAssignUnterprogrammFolder_Executed(param As Object)
-        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionsView).Name, NameOf(CommandAssignUnterprogrammFolder))
+        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionView).Name, NameOf(CommandAssignUnterprogrammFolder))
         Try
             Dim mFbd As New Ookii.Dialogs.Wpf.VistaFolderBrowserDialog()
             Dim mMsg As String = Localize.FileDialog.TitleSelectUnterprogrammFolder
@@ -613,7 +613,7 @@ Public Class PCDVersionView
     End Sub
 
     Private Sub CommandAssignUserFilesFolder_Executed(param As Object)
-        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionsView).Name, NameOf(CommandAssignUserFilesFolder))
+        Dim mName As String = String.Format("{0} - {1}", GetType(PCDVersionView).Name, NameOf(CommandAssignUserFilesFolder))
         Try
             Dim mFbd As New Ookii.Dialogs.Wpf.VistaFolderBrowserDialog()
             Dim mMsg As String = Localize.FileDialog.TitleSelectEinstellungenFolder

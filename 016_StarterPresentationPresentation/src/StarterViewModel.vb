@@ -252,12 +252,12 @@ Public Class StarterViewModel
             _PCDVersionViewList = value
         End Set
     End Property
-    Private _PCDVersionsView As PCDVersionsView
-    Property PCDVersionsView As PCDVersionsView
+    Private _PCDVersionsView As PCDVersionView
+    Property PCDVersionsView As PCDVersionView
         Get
             Return _PCDVersionsView
         End Get
-        Set(value As PCDVersionsView)
+        Set(value As PCDVersionView)
             _PCDVersionsView = value
         End Set
     End Property
@@ -777,7 +777,7 @@ Public Class StarterViewModel
     End Sub
 
     Public Sub WaitCursor()
-        Dim message As New SwitchCursorMessage(Cursors.Wait)
+        Dim message As New Messages.StarterWindow.SwitchCursorMessage(Cursors.Wait)
         WeakReferenceMessenger.Default.Send(message)
     End Sub
 
@@ -810,7 +810,7 @@ Public Class StarterViewModel
 
             Dim newList As MTObservableCollection(Of PCDVersionView)
             newList = GetPCDVersionViewList()
-            SelectedPCDVersionView = PCDVersionViewList.FirstOrDefault
+            SelectedPCDVersionView = newList.FirstOrDefault
 
             ' The collection is cleared and refilled in place rather than replaced.
             ' PCDVersionListCollectionView wraps this same instance since the constructor, and
