@@ -140,6 +140,7 @@ Public Class StarterViewModel
             ' must not be set before this line.
             SettingsWriter = New XMLFile.XMLSettingsWriter()
             WartenAufPCDFensterPresenter = New WartenAufPCDFensterViewModel(Me)
+            WaitForLaunchOfPCDViewModel = New WaitForLaunchOfPCDViewModel(Me)
             ' This must run after Localize is created, because it reads Localize.MenuItem.
             ValidateStandardVersionsFile()
             Title = $"{Localize.Title.MainWindow} {Environment.UserName}"

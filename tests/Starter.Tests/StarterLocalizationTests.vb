@@ -10,7 +10,15 @@ Public Class StarterLocalizationTests
     Private ReadOnly SameWord As String() = {"es-ES Validation.Fehler"}
 
     ''' <summary>
-    ''' Every text of every Localize group, as "Group.Property", read in the given UI culture.
+    ''' Texts LaunchPCD reads from PCDStarter directly, where no Localize group has them.
+    ''' </summary>
+    Private Shared ReadOnly LaunchKeys As String() = {"sErrorPCDLRNEXE", "sUnzulässigeEXE", "sCbx_PrePCDMIS_Wait", "sCbx_PrePCDMIS_Milliseconds",
+        "sCbx_PrePCDMIS_Unlimited", "sCbx_PrePCDMIS_ForTheTerminationOfTheShellCommands", "sErrorInBefehlszeilenDatei", "sErrorBefehlzeile",
+        "sErrorStartingPCD", "sCaptionsErrorStartingPCD"}
+
+    ''' <summary>
+    ''' Every text of every Localize group, as "Group.Property", and the launch texts, read in the
+    ''' given UI culture.
     ''' </summary>
     Private Shared Function ReadTexts(cultureName As String) As Dictionary(Of String, String)
         Dim saved As CultureInfo = Thread.CurrentThread.CurrentUICulture
@@ -22,6 +30,9 @@ Public Class StarterLocalizationTests
                 For Each member In group.PropertyType.GetProperties()
                     texts.Add($"{group.Name}.{member.Name}", CStr(member.GetValue(group.GetValue(localize))))
                 Next
+            Next
+            For Each key In LaunchKeys
+                texts.Add(key, StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString(key))
             Next
             Return texts
         Finally
