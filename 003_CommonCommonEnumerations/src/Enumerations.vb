@@ -66,6 +66,15 @@ Public Enum ENUM_AUTOMOVE
     BOTH = 1
     BEFORE = 2
     AFTER = 3
+    ' A feature's auto-move toggle less one: moves before and after, before only, after only.
+    TwoPoint = BOTH
+    OnePoint = BEFORE
+    OnePointWithRetractOnly = AFTER
+    ' The avoidance move of a fixture feature (ESF): the default one or along X, Y or Z.
+    AUTOMOV_DEFAULT = 4
+    AUTOMOV_AUTO_X = 5
+    AUTOMOV_AUTO_Y = 6
+    AUTOMOV_AUTO_Z = 7
 End Enum
 ''' <summary>
 ''' An unassigned value here is LABEL, not NO, because LABEL is 0.

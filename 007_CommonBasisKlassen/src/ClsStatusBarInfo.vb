@@ -44,6 +44,13 @@ Public Class ClsStatusBarInfo
         TWO = 2
         PROBES = 3
         TIPS = 4
+        ' Other names for the two bars; the status bar's own bar and all bars at once.
+        ProgressBarOne = ONE
+        IProgressBarOne = ONE
+        IProgressBarTwo = TWO
+        TWO_ACTIVE = TWO
+        StatusBarProgressbar = 5
+        IProgressBarAll = 6
     End Enum
     Public Enum ENUM_MODE_PROGRESSBAR
         ABSOLUTE = 0

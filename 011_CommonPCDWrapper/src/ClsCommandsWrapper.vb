@@ -533,7 +533,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             'womit die genutzte instanz von uns (nicht die PCD interne) bekannt ist.
             WCommandsPCD = New ClsCommandsWrapperPCD(Cmds)
 
-            ThreadsList = New List(Of Threading.Thread)
+            ThreadsList = New List(Of Thread)
             AsyncWorker = _AsyncWorker
             DoWorkEventArgs = _DoWorkEventArgs
             ' The result starts as UNBEKANNT. The reading steps set it to OK or FEHLER.
@@ -714,7 +714,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' One thread is started per read area. ReadAreas.Count is used instead of the
             ' requested thread count, so exactly the created areas are processed.
             For iAnz = 1 To ReadAreas.Count
-                oThread = New Threading.Thread(AddressOf ThreadWorkSortInLists)
+                oThread = New Thread(AddressOf ThreadWorkSortInLists)
                 ' Thread numbers start at 1, while ReadAreas is indexed from 0.
                 oThreadWorkObject = New ClsThreadWorkObject(oThread, iAnz, ReadAreas(iAnz - 1), _AsyncWorker, _DoWorkEventArgs)
                 ThreadsList.Add(oThread)
@@ -765,7 +765,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' This loop uses ReadAreas(iAnz - 1) for NumThreads threads. ReadAreas must therefore
             ' still hold at least NumThreads areas from an earlier phase.
             For iAnz = 1 To NumThreads
-                oThread = New Threading.Thread(AddressOf ThreadWorkSortInLists)
+                oThread = New Thread(AddressOf ThreadWorkSortInLists)
                 oThreadWorkObject = New ClsThreadWorkObject(oThread, iAnz, ReadAreas(iAnz - 1), _AsyncWorker, _DoWorkEventArgs)
                 ThreadsList.Add(oThread)
                 oThread.Start(oThreadWorkObject)
@@ -894,7 +894,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' loop runs.
             For iAnz = 1 To NumThreads
                 'Verteilst die Methode ThreadWorkSortInUidDictionaries auf 'iAnz' Threads
-                oThread = New Threading.Thread(AddressOf ThreadWorkSortInUidDictionaries)
+                oThread = New Thread(AddressOf ThreadWorkSortInUidDictionaries)
                 oThreadWorkObject = New ClsThreadWorkObject(oThread, iAnz, ReadAreas(iAnz - 1), _AsyncWorker, _DoWorkEventArgs)
                 ThreadsList.Add(oThread)
                 oThread.Start(oThreadWorkObject)
@@ -963,7 +963,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' Lassen mehrere Threads laufen
             iCount = 0
             For iAnz = 1 To ReadAreas.Count
-                oThread = New Threading.Thread(AddressOf ThreadWorkReadAllCommands)
+                oThread = New Thread(AddressOf ThreadWorkReadAllCommands)
                 oThreadWorkObject = New ClsThreadWorkObject(oThread, iAnz, ReadAreas(iAnz - 1), _AsyncWorker, _DoWorkEventArgs)
                 ThreadsList.Add(oThread)
                 oThread.Start(oThreadWorkObject)
@@ -1036,7 +1036,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ReadAreas = ClsReadArea.CreateReadAreas(Cmds.Count, 1)
 
             iCount = 0
-            oThread = New Threading.Thread(AddressOf ThreadWorkReadAllCommands)
+            oThread = New Thread(AddressOf ThreadWorkReadAllCommands)
             oThreadWorkObject = New ClsThreadWorkObject(oThread, 1, ReadAreas.First, _AsyncWorker, _DoWorkEventArgs)
             oThread.Start(oThreadWorkObject)
 
@@ -1114,7 +1114,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' Lassen mehrere Threads laufen
             iCount = 0
             For iAnz = 1 To ReadAreas.Count
-                oThread = New Threading.Thread(AddressOf ThreadWorkCreatedWrappedCommands)
+                oThread = New Thread(AddressOf ThreadWorkCreatedWrappedCommands)
                 oThreadWorkObject = New ClsThreadWorkObject(oThread, iAnz, ReadAreas(iAnz - 1), _AsyncWorker, _DoWorkEventArgs)
                 ThreadsList.Add(oThread)
                 oThread.Start(oThreadWorkObject)

@@ -83,12 +83,12 @@ Public Class ClsFeatureCommandWrapper
 
     Public Property IsGenericLine As Boolean
     Public Property IsGenericFeature As Boolean
-    Public Property TheoCenter As Point
+    Public Property TheoCenter As Common.Math.SOLLETIX.Point
     ''' <summary>
     ''' This is read live from the command on every access, unlike TheoCenter, which is cached by
     ''' InitProperties. It differs from MeasVector only in the data type that is requested.
     ''' </summary>
-    Public ReadOnly Property MeasCenter As Point
+    Public ReadOnly Property MeasCenter As Common.Math.SOLLETIX.Point
         Get
             ' GetData replaces this instance through ByRef. ToPoint is called on the wrapper that
             ' GetData hands back.
@@ -98,7 +98,7 @@ Public Class ClsFeatureCommandWrapper
         End Get
     End Property
 
-    Public ReadOnly Property MeasVector As Point
+    Public ReadOnly Property MeasVector As Common.Math.SOLLETIX.Point
         Get
             Dim _PointData = New ClsPCDPointDataWrapper()
             GetData(_PointData, CType(1, FDATA_TYPES), CType(3, FDATA_DATASET), CType(13, FDATA_COORDSYS), "", CType(0, ENUM_PLANE_TYPE))
@@ -136,8 +136,8 @@ Public Class ClsFeatureCommandWrapper
     ''' change the feature.
     ''' </summary>
     Public Property AutoMoveType As Common.CommonEnumerations.ENUM_AUTOMOVE
-    Public Property RetractMove As Point
-    Public Property PrehitMove As Point
+    Public Property RetractMove As Common.Math.SOLLETIX.Point
+    Public Property PrehitMove As Common.Math.SOLLETIX.Point
 
     ''' <summary>
     ''' This is True when both distances match, or when AutoMoveDistance2 cannot be read from the
@@ -175,7 +175,7 @@ Public Class ClsFeatureCommandWrapper
         For i = 1 To 5
 
             CType(_Command, ICommand).Next()
-            _Cmd = New ClsCommandWrapper(_Command, Nothing)
+            _Cmd = New ClsCommandWrapper(_Command)
 
             If _Cmd.IsDimension Then
 
@@ -211,15 +211,15 @@ Public Class ClsFeatureCommandWrapper
                             ' Walks past the remaining dimension commands of the current run.
                             ' _Command ends on the first command that is not a dimension.
                             CType(_Command, ICommand).Next()
-                            _Cmd = New ClsCommandWrapper(_Command, Nothing)
+                            _Cmd = New ClsCommandWrapper(_Command)
                         End While
 
                         ' The first command after the run is kept as the candidate result.
                         ' Stepping past it lets the outer loop check whether another run of
                         ' dimensions for this feature follows.
-                        _CmdBackUp = New ClsCommandWrapper(_Command, Nothing)
+                        _CmdBackUp = New ClsCommandWrapper(_Command)
                         CType(_Command, ICommand).Next()
-                        _Cmd = New ClsCommandWrapper(_Command, Nothing)
+                        _Cmd = New ClsCommandWrapper(_Command)
                     End If
                 End While
                 ' This is the command right after the last run that belonged to this feature.
@@ -258,7 +258,7 @@ Public Class ClsFeatureCommandWrapper
                 TheoCenter = ESFFeature.TheoCenter
                 TheoVector = ESFFeature.TheoVector
             Else
-                TheoCenter = New Point
+                TheoCenter = New Common.Math.SOLLETIX.Point
                 TheoVector = New Vektor3
                 ' TheoCenter and TheoVector are fresh objects that are filled here.
                 ' ComputePrehitMove and ComputeRetractMove read only these cached values, not the
@@ -306,7 +306,7 @@ Public Class ClsFeatureCommandWrapper
     ''' Berechnet die Bewegungsposition bei PrehitMethode.AutoMove oder PrehitMethode.AutoRetract
     ''' Vor dem Aufruf müssen die Umgebungsvariablen TheoCenter und TheoVector gefüllt werden (siehe InitProperties)
     ''' </summary>
-    Public Function ComputePrehitMove(_Prehit As Double, _TDiam As Double) As Point
+    Public Function ComputePrehitMove(_Prehit As Double, _TDiam As Double) As Common.Math.SOLLETIX.Point
 
         Const _ConstFunctionName As String = NameOf(ComputePrehitMove)
         Dim _sFunctionInfoString = $"{ConstClassName} - {_ConstFunctionName}"
@@ -342,7 +342,7 @@ Public Class ClsFeatureCommandWrapper
 
     End Function
 
-    Public Function ComputeRetractMove(_Retract As Double, _TDiam As Double) As Point
+    Public Function ComputeRetractMove(_Retract As Double, _TDiam As Double) As Common.Math.SOLLETIX.Point
         ' If an exception is caught, the function returns this Nothing value.
         ComputeRetractMove = Nothing
         Const _ConstFunctionName As String = NameOf(ComputeRetractMove)

@@ -397,7 +397,7 @@ Public Class ClsProbeWrapper
             ' execute. Other UI input is also processed during the wait, so commands can re-enter.
             While (Me.i_AsyncWorker.IsBusy)
                 System.Windows.Forms.Application.DoEvents()
-                Threading.Thread.Sleep(10)
+                System.Threading.Thread.Sleep(10)
             End While
         Catch ex As Exception
             MessageBox.Show(ex.Message, METHODNAME, MessageBoxButton.OK, MessageBoxImage.Exclamation)
@@ -469,7 +469,7 @@ Public Class ClsProbeWrapper
                 Me.Probes.SaveChanges()
                 Trace.WriteLine(String.Format("{0} - {1}", METHODNAME, "SaveChanges"))
                 'debug>
-                Dim tmpCmd As New ClsCommandWrapper(Me.Cmds.CurrentCommand, Nothing)
+                Dim tmpCmd As New ClsCommandWrapper(Me.Cmds.CurrentCommand)
                 If tmpCmd.IsActiveTip Then Me.Cmds.CurrentCommand.Remove()
                 'debug<
             End If

@@ -5,9 +5,10 @@ Imports System.Windows
 Imports System.ComponentModel ' INotifyPropertyChanged
 
 
-<Diagnostics.DebuggerDisplay("{ToString}")>
+<System.Diagnostics.DebuggerDisplay("{ToString}")>
 Public Class ClsWrapperCadHandle
   Inherits PCDLRN.CadHandle
+  Implements PCDLRN.ICadHandle
 
   ''' <summary>
   ''' Leaves CadHandle as Nothing. CadHandle must be set before PartInstanceId, SubCadId or
@@ -99,7 +100,7 @@ End Class
 ''' Wraps a PC-DMIS surface point. Position and normal are copied at construction. Selection state
 ''' and computed distances notify bindings on change.
 ''' </summary>
-<Diagnostics.DebuggerDisplay("{ToString}")>
+<System.Diagnostics.DebuggerDisplay("{ToString}")>
 Public Class ClsWrapperCadPointOnSurface
   Implements INotifyPropertyChanged   ' Event um dem Binding Property Changed mitzuteilen
 

@@ -1,5 +1,6 @@
 ' Stand-in for the enumerations of PC-DMIS's automation library PCDLRN (only the members the
-' callers name; the numbers are those the callers pass with CType where they pass one).
+' callers name; the numbers are those the callers pass with CType where they pass one). An
+' enumeration that the callers only name as a type has one member, Unset, since VB needs one.
 
 Public Enum ENUM_AXIS_TYPE
     ZPLUS = 0
@@ -16,6 +17,7 @@ End Enum
 
 Public Enum ENUM_FIELD_TYPES
     efBorderOutput
+    FIELD_DATA
 End Enum
 
 ''' <summary>
@@ -47,6 +49,90 @@ Public Enum FPOINT_TYPES
     FPOINT_CENTROID
 End Enum
 
+''' <summary>
+''' POLEADG and POLEADGEND open and close a group of commands.
+''' </summary>
 Public Enum OBTYPE
     AUTO_VECTOR_POINT
+    POLEADG
+    POLEADGEND
+    POWORKP
+    LABEL
+    LOAD_PROBE = 61
+End Enum
+
+Public Enum ENUM_FEATURE_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_PCD_COMMENT_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_TIPTYPES
+    Unset
+End Enum
+
+Public Enum UNITTYPE
+    Unset
+End Enum
+
+Public Enum GDTTYPE
+    Unset
+End Enum
+
+Public Enum OpenRoutineStatus
+    Unset
+End Enum
+
+Public Enum ENUM_CAD_COLLECTIONS
+    Unset
+End Enum
+
+Public Enum EDGE_MEASURE_TYPES
+    Unset
+End Enum
+
+Public Enum HIGH_POINT_SEARCH_MODES
+    Unset
+End Enum
+
+Public Enum ENUM_ALIGN_WORKPLANE
+    Unset
+End Enum
+
+Public Enum ENUM_GENERIC_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_GENERIC_DISPLAY
+    Unset
+End Enum
+
+Public Enum ENUM_GENERIC_ALIGN
+    Unset
+End Enum
+
+Public Enum ENUM_FILTER_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_FEATREF_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_BEST_FIT_MATH_TYPES
+    Unset
+End Enum
+
+Public Enum ENUM_VISION_TARGET_TYPE
+    Unset
+End Enum
+
+Public Enum FHITDATA_TYPES
+    Unset
+End Enum
+
+Public Enum EVALUATION_TYPES
+    Unset
 End Enum
