@@ -30,44 +30,11 @@ Public Class CommonMathTests
     End Function
 
     ''' <summary>
-    ''' Stands for a command, the command list and an alignment of a part program.
+    ''' The command list of a new part program of the PC-DMIS stand-in.
     ''' </summary>
-    Private Class FakeCmd
-        Implements Command, Commands, AlignCmnd
-        Public Toggle As Integer, Added As New List(Of FakeCmd)
-        Public Property CadToPartMatrix As DmisMatrix Implements AlignCmnd.CadToPartMatrix
-        Public ReadOnly Property FeatureCommand As New FeatCmd Implements Command.FeatureCommand
-        Public ReadOnly Property Parent As Commands Implements Command.Parent
-            Get
-                Return Me
-            End Get
-        End Property
-        Public ReadOnly Property AlignmentCommand As AlignCmnd Implements Command.AlignmentCommand
-            Get
-                Return Me
-            End Get
-        End Property
-        Public ReadOnly Property CurrentCommand As Command Implements Commands.CurrentCommand, Commands.CurrentAlignment
-            Get
-                Return Me
-            End Get
-        End Property
-        Public Function GetToggleValue(FieldType As ENUM_FIELD_TYPES, TypeIndex As Integer) As Integer Implements Command.GetToggleValue
-            Return Toggle
-        End Function
-        Public Sub GetUniqueID(ByRef UniqueID1 As Integer, ByRef UniqueID2 As Integer) Implements Command.GetUniqueID
-        End Sub
-        Public Function InsertionPointAfter(Cmd As Command) As Boolean Implements Commands.InsertionPointAfter
-            Return True
-        End Function
-        Public Function FindByUniqueID(UniqueID1 As Integer, UniqueID2 As Integer) As Command Implements Commands.FindByUniqueID
-            Return Me
-        End Function
-        Public Function Add(Type As OBTYPE, AutoPosition As Boolean) As Command Implements Commands.Add
-            Added.Add(New FakeCmd)
-            Return Added.Last
-        End Function
-    End Class
+    Private Shared Function NewProgram() As Commands
+        Return New ApplicationClass().PartPrograms.Add("Test", UNITTYPE.Unset, "", "").Commands
+    End Function
 
     <Fact>
     Public Sub VectorArithmetic()
@@ -172,10 +139,12 @@ Public Class CommonMathTests
         turnedOnly.Origin = New PointDataClass
         AssertVec(0, -1, 0, V3.ToLocalCoordinates(New Vektor3(1, 0, 0), turnedOnly, ENUM_AXIS_TYPE.ZPLUS))
 
-        ' Through the part program: the alignment in force after the command is used.
-        Dim program As New FakeCmd With {.CadToPartMatrix = Turned90()}
+        ' Through the part program: the alignment in force after the command is used (in the
+        ' stand-in any command can carry the alignment part).
+        Dim aligned As CommandClass = NewProgram().Add(OBTYPE.LABEL, True)
+        aligned.AlignmentCommand = New AlignCmndClass With {.CadToPartMatrix = Turned90()}
         Dim v As New Vektor3(0, 2, 0)
-        AssertVec(2, 0, 0, V3.ToLocalCoordinates(v, program))
+        AssertVec(2, 0, 0, V3.ToLocalCoordinates(v, aligned))
         AssertVec(0, 2, 0, v)
         Assert.Null(V3.ToLocalCoordinates(v, CType(Nothing, Command)))
     End Sub
@@ -194,7 +163,8 @@ Public Class CommonMathTests
 
     <Fact>
     Public Sub VectorsFromAndToTheFeatureCommands()
-        Dim cmd As New FakeCmd
+        Dim program = NewProgram()
+        Dim cmd As Command = program.Add(OBTYPE.AUTO_VECTOR_POINT, True)
         cmd.FeatureCommand.PutVector(FVECTOR_TYPES.FVECTOR_VECTOR, FDATA_DATASET.FDATA_NOMINAL, 0, 3, 4)
         AssertVec(0, 0.6, 0.8, V3.GetVectorFromPCDFeature(cmd, FVECTOR_TYPES.FVECTOR_VECTOR, FDATA_DATASET.FDATA_NOMINAL))
         Assert.Null(V3.GetVectorFromPCDFeature(Nothing, FVECTOR_TYPES.FVECTOR_VECTOR, FDATA_DATASET.FDATA_NOMINAL))
@@ -202,10 +172,10 @@ Public Class CommonMathTests
         ' Written points follow each other at the insertion point, each with its ID.
         Call New VectorPoint(New Point(1, 2, 3), New Vektor3(0, 0, 1)).SchreibeVektorpunkt(cmd, "PL_1_1")
         Call New VectorPoint(New Point(4, 5, 6), New Vektor3(1, 0, 0)).SchreibeVektorpunkt(cmd, "PL_1_2")
-        Assert.Equal({"PL_1_1", "PL_1_2"}, cmd.Added.Select(Function(x) x.FeatureCommand.ID))
+        Assert.Equal({"PL_1_1", "PL_1_2"}, {program.Item(2).ID, program.Item(3).ID})
         Dim written As PointData = New PointDataClass
-        cmd.Added(1).FeatureCommand.GetData(written, FDATA_TYPES.FDATA_POINT, FDATA_DATASET.FDATA_NOMINAL, FDATA_COORDSYS.FDATA_OMPLANE, "", ENUM_PLANE_TYPE.EPT_UNDEF)
+        program.Item(3).FeatureCommand.GetData(written, FDATA_TYPES.FDATA_POINT, FDATA_DATASET.FDATA_NOMINAL, FDATA_COORDSYS.FDATA_OMPLANE, "", ENUM_PLANE_TYPE.EPT_UNDEF)
         Assert.Equal("X 4 Y 5 Z 6", New Point(written).ToString)
-        AssertVec(1, 0, 0, V3.GetVectorFromPCDFeature(cmd.Added(1), FVECTOR_TYPES.FVECTOR_VECTOR, FDATA_DATASET.FDATA_NOMINAL))
+        AssertVec(1, 0, 0, V3.GetVectorFromPCDFeature(program.Item(3), FVECTOR_TYPES.FVECTOR_VECTOR, FDATA_DATASET.FDATA_NOMINAL))
     End Sub
 End Class
