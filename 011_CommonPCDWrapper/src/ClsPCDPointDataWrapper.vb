@@ -1,5 +1,3 @@
-Imports Common.Math
-
 ''' <summary>
 ''' A PCDLRN PointData that ClsFeatureCommandWrapper fills and unwraps (GetData, PutData) and that
 ''' is read as a point.
@@ -20,8 +18,8 @@ Public Class ClsPCDPointDataWrapper
 
     Public ReadOnly Property PointData As PCDLRN.PointData
 
-    Public Function ToPoint() As SOLLETIX.Point
-        Return New SOLLETIX.Point(PointData)
+    Public Function ToPoint() As Common.Math.SOLLETIX.Point
+        Return New Common.Math.SOLLETIX.Point(PointData)
     End Function
 
     Public Property X As Double Implements PCDLRN.PointData.X

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 ''' <summary>
 ''' One open part program for the list of part programs (ClsPPsWrapper), with its commands wrapped
 ''' when they are asked for.
@@ -16,7 +14,7 @@ Public Class ClsPPWrapper
     ''' _DoWorkEventArgs.Result tells whether that worked (ENUM_MESSPROGRAMME_EINLESEN).
     ''' </summary>
     Public Sub New(_IsCreateWrappedCommands As Boolean, _PP As PCDLRN.PartProgram,
-                   _AsyncWorker As BackgroundWorker, ByRef _DoWorkEventArgs As DoWorkEventArgs)
+                   _AsyncWorker As System.ComponentModel.BackgroundWorker, ByRef _DoWorkEventArgs As System.ComponentModel.DoWorkEventArgs)
         PP = _PP
         If _IsCreateWrappedCommands Then
             WrappedCommands = New ClsCommandsWrapper(_PP, _AsyncWorker, _DoWorkEventArgs)
