@@ -1177,6 +1177,7 @@ Namespace ViewModel
             Handles EventsPCD.OnClosingApplication
             Dim strErrorMessage As String = String.Format("{0} - {1}.OnClosePartProgram", ConstClassName,
                                                           "EventsPCD_OnClosingApplication")
+            RaiseEvent OnClosingApplicationEvent(UserExit, LockObjectCount)
         End Sub
 
         Public Sub OnUpdateStatusMessage(ByVal _msg As String)
