@@ -15,4 +15,37 @@ Public Class LocalizeMenuItem
             Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("StandardDateiVerwendenToolStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
         End Get
     End Property
+
+    ''' <summary>
+    ''' Menu texts of the starter window.
+    ''' </summary>
+    Public ReadOnly Property Language As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("SpracheToolStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property StandardFile As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("StandardDateiStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property AssignStandardFile As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("StandardDateiFestlegenToolStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property OpenLogfile As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("OpenLogfileToolStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property OpenLogfileFolder As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("OpenLogfileFolderToolStripMenuItemText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
 End Class

@@ -96,4 +96,29 @@ Public Class LocalizeText
     End Property
 
 
+    'Buttons:
+    Public ReadOnly Property Launch As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("btnLaunchText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property Close As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("btnCloseText", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property Cancel As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("ButtonAbbruchContent", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
+    Public ReadOnly Property SettingsEditor As String
+        Get
+            Return Global.StarterPresentation.Localization.Starter.Resources.PCDStarter.ResourceManager.GetString("MenuItemSettingsEditorHeader", System.Threading.Thread.CurrentThread.CurrentUICulture)
+        End Get
+    End Property
+
 End Class

@@ -244,9 +244,6 @@ Public Class MessageListener
                                                               ' result is stored on the message, so the sender can
                                                               ' read it after its send call returns.
                                                               msg.DialogResult = dlg.ShowDialog()
-                                                              If msg.DialogResult.GetValueOrDefault() Then
-                                                                  Stop
-                                                              End If
                                                           Catch ex As Exception
                                                               MessageBox.Show(ex.Message, MethodenName, MessageBoxButton.OK, MessageBoxImage.Exclamation)
                                                           End Try

@@ -23,5 +23,23 @@ Public Class StarterWindow
         Me.DataContext = Me.viewModel
     End Sub
 
+    ' The window's events go to the view model's commands. DataContext is read at each event:
+    ' MessageListener gives the window a new view model when the language is switched.
+    Private Sub StarterWindow_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
+        TryCast(DataContext, StarterViewModel)?.Command_WindowLoaded.Execute(e)
+    End Sub
+
+    Private Sub StarterWindow_SizeChanged(sender As Object, e As SizeChangedEventArgs) Handles Me.SizeChanged
+        TryCast(DataContext, StarterViewModel)?.Command_WindowSizeChanged.Execute(e)
+    End Sub
+
+    Private Sub StarterWindow_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
+        TryCast(DataContext, StarterViewModel)?.CommandWindowClosing.Execute(e)
+    End Sub
+
+    Private Sub StarterWindow_ContentRendered(sender As Object, e As EventArgs) Handles Me.ContentRendered
+        TryCast(DataContext, StarterViewModel)?.CommandWindowContentRendered.Execute(e)
+    End Sub
+
 
 End Class
