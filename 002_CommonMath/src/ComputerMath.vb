@@ -426,9 +426,9 @@ Public Class Cylinder
                                     Dim DistancePointLineEndPoint As Double = (FinalPoint - Line.EndPoint).Lenght
                                     Dim VectPointLine As Vektor3 = (Line.Point - FinalPoint).ToNormalizedVector
                                     Dim DR As Boolean = Line.Vector.IstGegenläufig(VectPointLine, 0.0)
-                                    ' Otherwise only the distance from the start point is compared
-                                    ' with Length.
-                                    If (FinalPoint - Line.Point).Lenght <= Line.Length Then
+                                    ' Otherwise the point must lie ahead of the start point and
+                                    ' within Length of it.
+                                    If DR AndAlso (FinalPoint - Line.Point).Lenght <= Line.Length Then
                                         FinalPointList.Add(FinalPoint)
                                     End If
                                 End If
