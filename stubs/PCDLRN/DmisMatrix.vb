@@ -12,6 +12,7 @@ Public Interface DmisMatrix
     Function Inverse() As DmisMatrix
     Function Multiply(Matrix As DmisMatrix) As DmisMatrix
     Function TransformDataForward(Data As PointData, Optional TransformType As ENUM_TRANSFORMATION_TYPES = ENUM_TRANSFORMATION_TYPES.TRANSFORM_XYZ, Optional Workplane As ENUM_PLANE_TYPE = ENUM_PLANE_TYPE.EPT_UNDEF) As Boolean
+    Function TransformDataBack(Data As PointData, Optional TransformType As ENUM_TRANSFORMATION_TYPES = ENUM_TRANSFORMATION_TYPES.TRANSFORM_XYZ, Optional Workplane As ENUM_PLANE_TYPE = ENUM_PLANE_TYPE.EPT_UNDEF) As Boolean
 End Interface
 
 <ProgId("PCDLRN.DmisMatrix")>
@@ -80,5 +81,12 @@ Public Class DmisMatrixClass
         Data.Y = Dot(r(1), x, y, z)
         Data.Z = Dot(r(2), x, y, z)
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Undoes TransformDataForward.
+    ''' </summary>
+    Public Function TransformDataBack(Data As PointData, Optional TransformType As ENUM_TRANSFORMATION_TYPES = ENUM_TRANSFORMATION_TYPES.TRANSFORM_XYZ, Optional Workplane As ENUM_PLANE_TYPE = ENUM_PLANE_TYPE.EPT_UNDEF) As Boolean Implements DmisMatrix.TransformDataBack
+        Return Inverse.TransformDataForward(Data, TransformType, Workplane)
     End Function
 End Class

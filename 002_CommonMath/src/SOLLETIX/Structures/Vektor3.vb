@@ -56,7 +56,7 @@ Namespace SOLLETIX.Structures
 
                 ' Example: (1,0,0) and (1,1,0) give a dot product of 1 and lengths 1 * 1.414, so
                 ' Acos(0.7071) = 45 degrees. Acos keeps the result within 0 to 180.
-                erg = System.Math.Acos(ScalarProdukt(V1, V2) / (Betrag(V1) * Betrag(V2))) * 180 / System.Math.PI
+                erg = System.Math.Acos(System.Math.Max(-1.0R, System.Math.Min(1.0R, ScalarProdukt(V1, V2) / (Betrag(V1) * Betrag(V2))))) * 180 / System.Math.PI
                 ' A zero-length input makes this 0/0 = NaN, which is reported as 0 degrees rather
                 ' than NaN.
                 If Double.IsNaN(erg) Then
@@ -836,10 +836,10 @@ exitTry:
                     Dim CommandSp As Commands = Cmd.Parent
                     CommandSp.InsertionPointAfter(Cmd)
                     Dim CadMatrix As PCDLRN.DmisMatrix = CommandSp.CurrentAlignment.AlignmentCommand.CadToPartMatrix
-                    ' This differs from VectorForward only in normalizing curVector before the
-                    ' transform. The same forward call and arguments follow.
+                    ' This normalizes curVector before the transform, then applies the inverse
+                    ' transform with the same arguments as VectorForward.
                     Dim XYZ = curVector.Normalize.ToPCDPointData
-                    CadMatrix.TransformDataForward(XYZ, CType(1, ENUM_TRANSFORMATION_TYPES), CType(0, ENUM_PLANE_TYPE))
+                    CadMatrix.TransformDataBack(XYZ, CType(1, ENUM_TRANSFORMATION_TYPES), CType(0, ENUM_PLANE_TYPE))
                     V.IJK(XYZ.I, XYZ.J, XYZ.K)
 
                 Catch ex As Exception
