@@ -226,7 +226,6 @@ Public Class ClsSettingsHandlerWrapped
 				' A non-zero private part is appended. For example, 2021.1 with private part 5
 				' gives "2021.1_Build5".
 				If fileVersion.FilePrivatePart <> 0 Then
-					Debugger.Break()
 					PcdVersion += "_Build" & fileVersion.FilePrivatePart
 				End If
 
