@@ -91,8 +91,9 @@ Public Class ClsSpecialFolder
 			' A capacity of 500 is above the 260-character MAX_PATH that the ANSI call writes.
 			' Passing fCreate False means a missing folder is not created.
 			Dim sbPath As New StringBuilder(" ", 500)
-			SHGetSpecialFolderPath(IntPtr.Zero, sbPath, cId, False)
-			strReturn = sbPath.ToString
+			If SHGetSpecialFolderPath(IntPtr.Zero, sbPath, cId, False) <> 0 Then
+				strReturn = sbPath.ToString
+			End If
 
 #Disable Warning BC42105 ' Function doesn 't return a value on all code paths
 		Catch ex As Exception
