@@ -88,8 +88,7 @@ Public Class ClsPcdmisSettingsBase
 			userSettingslock_.EnterWriteLock()
 			Try
 				' Nothing is written unless the Updated flag is set. The flag is cleared before
-				' writing, so after a failed write the next save skips this file until the
-				' settings change again.
+				' writing and set again if the write fails, so the next save tries this file again.
 				If userSettingsUpdated AndAlso userSettingsList IsNot Nothing Then
 					userSettingsUpdated = False
 					Dim settings As JsonSerializerSettings = PcdmisSettingsManager.GetSerializerSettings()
@@ -98,6 +97,9 @@ Public Class ClsPcdmisSettingsBase
 					' system and licence files use the WriteAllText default of UTF-8 without one.
 					System.IO.File.WriteAllText(PcdmisSettingsManager.UserSettingFileName, userSettingsJson, System.Text.Encoding.UTF8)
 				End If
+			Catch
+				userSettingsUpdated = True
+				Throw
 			Finally
 				userSettingslock_.ExitWriteLock()
 			End Try
@@ -117,6 +119,9 @@ Public Class ClsPcdmisSettingsBase
 					Dim systemSettingsJson As String = JsonConvert.SerializeObject(systemSettingsList, settings)
 					System.IO.File.WriteAllText(PcdmisSettingsManager.SystemSettingFileName, systemSettingsJson)
 				End If
+			Catch
+				systemSettingsUpdated = True
+				Throw
 			Finally
 				systemSettingslock_.ExitWriteLock()
 			End Try
