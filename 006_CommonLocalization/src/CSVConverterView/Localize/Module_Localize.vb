@@ -38,7 +38,6 @@ Friend Module Module_Localize
                 w.AddResource("Expander_Alignment.Header", "Ausrichtung")
                 w.AddResource("Groupbox_SelectProbeFile.Header", "Tasterdatei auswählen")
                 w.AddResource("Grouping_SectionCutPlaneNone.Header", "Keine")
-                w.AddResource("Grouping_SectionCutPlaneNone.Header", "Keine")
                 w.AddResource("MenuItem_SelectAll.Header", "Alle auswählen")
             Case "gb"
                 w.AddResource("MissingFeature.Header", "Missing Feature")
@@ -350,6 +349,7 @@ Friend Module Module_Localize
                 w.AddResource("Laden.Text", "Loading")
                 w.AddResource("UnDefiniert.Text", "Undefined")
                 w.AddResource("Wahr.Text", "True")
+                w.AddResource("ReferencedFeaturesNotFound.Text", "These referenced features were not found in the CSV files!")
                 w.AddResource("VorhandeneNormteile.Text", "Available standard parts")
                 w.AddResource("BenötigteNormteile.Text", "Requested standard parts")
                 w.AddResource("Thickness.Text", "Thickness")
@@ -373,6 +373,7 @@ Friend Module Module_Localize
                 w.AddResource("Laden.Text", "Nahrávání")
                 w.AddResource("UnDefiniert.Text", "Nedefinováno")
                 w.AddResource("Wahr.Text", "Pravda")
+                w.AddResource("ReferencedFeaturesNotFound.Text", "Tyto odkazované prvky nebyly nalezeny v souborech CSV!")
                 w.AddResource("VorhandeneNormteile.Text", "Dostupné standardní díly")
                 w.AddResource("BenötigteNormteile.Text", "Požadované standardní díly")
                 w.AddResource("Thickness.Text", "Tloušťka")
