@@ -264,6 +264,7 @@ Public Class ClsStatusBarInfo
             Dim _1_Prozent As Integer = (_MaxIndex / 100)
             If _CurIndex Mod _1_Prozent = 0 OrElse _CurIndex = 1 OrElse _CurIndex = _MaxIndex Then
                 _AsyncWorker.ReportProgress(_CurIndex, Me)
+                Exit Sub
             End If
             If _CurIndex = _MaxIndex Then
                 _AsyncWorker.ReportProgress(_CurIndex, Me)
@@ -294,6 +295,7 @@ Public Class ClsStatusBarInfo
             End If
             If _Index = _MaxIndex Then
                 _AsyncWorker.ReportProgress(Me.Value, Me)
+                Return Value
             End If
             If _MaxIndex < ConstUpdateInterval OrElse _Index = _MaxIndex Then
                 _AsyncWorker.ReportProgress(Me.Value, Me)
@@ -359,7 +361,7 @@ Public Class ClsStatusBarInfo
             Dim _ExpRestTimeSpan As New TimeSpan(CLng(_MultiplyTicks))
             Return CInt(New TimeSpan((_CurTimeSpan + _ExpRestTimeSpan).Ticks / Me.PGBMaximum).TotalMilliseconds)
         Catch ex As Exception
-            System.Diagnostics.Debugger.Break()
+            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
             System.Windows.MessageBox.Show(ex.Message, _Ident, System.Windows.MessageBoxButton.OK, System.Windows.MessageBoxImage.Exclamation)
         End Try
 
