@@ -705,7 +705,7 @@ Namespace ViewModel
                 Return bln
             End Get
             Set(ByVal value As Boolean)
-                PCD.Visible() = value
+                If Not PCD Is Nothing Then PCD.Visible() = value
                 OnPropertyChanged("PCDVisiblityToggle")
             End Set
         End Property
@@ -1104,16 +1104,15 @@ Namespace ViewModel
             Dim strErrorMessage As String = String.Format("{0} - {1}", ConstClassName, "ReleasePartProgramm")
             Try
 
-                ' PP only decides whether anything is released. The object released is read from
-                ' PCD.ActivePartProgram at the time of the call.
+                ' The part program passed in is the object that gets released.
                 If PP IsNot Nothing = True Then
-                    If TypeOf PCD.ActivePartProgram Is ClsPPWrapper Then
-                        Dim PPWrapper As ClsPPWrapper = TryCast(PCD.ActivePartProgram, ClsPPWrapper)
+                    If TypeOf PP Is ClsPPWrapper Then
+                        Dim PPWrapper As ClsPPWrapper = TryCast(PP, ClsPPWrapper)
                         Trace.WriteLine(Marshal.FinalReleaseComObject(PPWrapper.PP))
                         Marshal.FinalReleaseComObject(PPWrapper.PP)
                     Else
-                        Trace.WriteLine(Marshal.FinalReleaseComObject(PCD.ActivePartProgram))
-                        Marshal.FinalReleaseComObject(PCD.ActivePartProgram)
+                        Trace.WriteLine(Marshal.FinalReleaseComObject(PP))
+                        Marshal.FinalReleaseComObject(PP)
                     End If
                 End If
             Catch ex As Exception
@@ -1165,7 +1164,7 @@ Namespace ViewModel
                 Trace.WriteLine(strErrorMessage)
                 Trace.WriteLine(PP.FullName)
                 ' InitializeViewModel wires this event to ReleasePartProgramm, so raising it
-                ' releases the active part program.
+                ' releases PP.
                 RaiseEvent ClosePartProgramEvent(PP)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, strErrorMessage, MessageBoxButton.OK, MessageBoxImage.Exclamation)
@@ -1216,7 +1215,7 @@ Namespace ViewModel
         ''' <remarks></remarks>
         Private Sub EventsPCD_OnQuickFeatureSelection(ByVal QuickFeatureSelection As QuickFeatureSelection) _
             Handles EventsPCD.OnQuickFeatureSelection
-            Debugger.Break()
+            If Debugger.IsAttached Then Debugger.Break()
         End Sub
 
 
