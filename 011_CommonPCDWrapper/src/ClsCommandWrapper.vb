@@ -528,7 +528,7 @@ Public Class ClsCommandWrapper
                 Trace.WriteLine($"Switch arm environment _PP.CurrentArm from {_PP.CurrentArm} to 2 (SlaveArm) for feature {ID}")
                 _PP.CurrentArm = 2
             ElseIf Me.BothArms AndAlso _PP.CurrentArm <> 1 Then
-                Debugger.Break()
+                If Debugger.IsAttached Then Debugger.Break()
                 Trace.WriteLine($"Switch arm environment _PP.CurrentArm from {_PP.CurrentArm} to 1 (MasterArm) for feature {ID}")
                 _PP.CurrentArm = 1
             End If
