@@ -27,6 +27,7 @@ Public Class ClsCommentWrapper
     Catch ex As Exception
       Dim cProzedurname As String = String.Format("{0} - {1}", ConstClassName, "Sub New()")
       MESSAGEBOX.Show(ex.Message, cProzedurname, WHICHBOX.Ok, ICON.Exclamation)
+      Throw
     End Try
 
   End Sub
@@ -57,11 +58,12 @@ Public Class ClsCommentWrapper
       _Comment = CommentCommand.Comment
       ' Set only from the text read at construction. Assigning Comment later never updates or
       ' clears this flag. StartsWith without a comparison argument uses the current culture.
-      If Me.Comment.StartsWith("FIDES") Then Me.IsFidesComment = True
+      If Me.Comment IsNot Nothing AndAlso Me.Comment.StartsWith("FIDES") Then Me.IsFidesComment = True
 
 
     Catch ex As Exception
       MESSAGEBOX.Show(ex.Message, cProzedurname, WHICHBOX.Ok, ICON.Exclamation)
+      Throw
     End Try
 
   End Sub
@@ -92,9 +94,9 @@ Public Class ClsCommentWrapper
       ToString = String.Format("{0}{1}{2}", uid.ToString, Environment.NewLine, cText)
     Else
       If Not String.IsNullOrEmpty(ID) Then
-        ToString = String.Format(CultureInfo.CurrentCulture, "{0} {1}", ID, Command.Type)
+        ToString = String.Format(CultureInfo.CurrentCulture, "{0} {1}", ID, CommentType)
       Else
-        ToString = Command.Type
+        ToString = CommentType.ToString()
       End If
     End If
   End Function
