@@ -199,10 +199,11 @@ Public Class ClsFeatureCommandWrapper
 
                         ' A run whose Feat1 is another feature's ID ends the search, and the
                         ' command recorded after the previous run is returned. If this happens on
-                        ' the very first run, nothing has been recorded yet and Nothing comes back
-                        ' without the fallback below.
+                        ' the very first run, nothing has been recorded yet and the feature command
+                        ' itself is returned.
                         If String.Equals(_DimWrapper.Feat1, ID) Then
                         Else
+                            If _CmdBackUp Is Nothing Then Return Command
                             Return _CmdBackUp
                         End If
 
