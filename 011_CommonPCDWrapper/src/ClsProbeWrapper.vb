@@ -357,6 +357,7 @@ Public Class ClsProbeWrapper
             Me.Probes.Parent.RefreshPart()
 
             Me.Probes.SaveChanges()
+            tmp = True
 
             ' FinalReleaseComObject returns 0 once the runtime wrapper is fully released. Only
             ' then is a collection forced so the COM object is freed before the next call.
@@ -481,11 +482,13 @@ Public Class ClsProbeWrapper
             tmpStatusBarInfo.Message = String.Format("FinalReleaseComObject probe {0}", Me.Name)
             worker.ReportProgress(0, tmpStatusBarInfo)
             System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Me.Probe)
+            Me.Probe = Nothing
 
             GC.Collect(2)
             System.GC.WaitForPendingFinalizers()
         Catch ex As Exception
             MessageBox.Show(ex.Message, METHODNAME, MessageBoxButton.OK, MessageBoxImage.Exclamation)
+            Throw
         End Try
     End Sub
 
@@ -495,10 +498,12 @@ Public Class ClsProbeWrapper
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
-                Stop
+                If Debugger.IsAttached Then Stop
             Else
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Me.Probe.Tips)
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Me.Probe)
+                If (Not Me.Probe Is Nothing) Then
+                    System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Me.Probe.Tips)
+                    System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Me.Probe)
+                End If
                 Trace.WriteLine(String.Format("{0} - {1}={2}", METHODNAME, "ProbeFileHasChanges", Me.ProbeFileHasChanges))
                 If (Me.ProbeFileHasChanges = True) Then
                     Me.Probes.SaveChanges()
@@ -527,7 +532,7 @@ Public Class ClsProbeWrapper
         Try
             Dim progressPercentage As Integer = e.ProgressPercentage
             Dim userState As Object = e.UserState
-            Debugger.Break()
+            If Debugger.IsAttached Then Debugger.Break()
         Catch ex As Exception
             MessageBox.Show(ex.Message, METHODNAME, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         End Try
