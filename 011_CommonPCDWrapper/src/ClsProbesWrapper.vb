@@ -190,6 +190,7 @@ Partial Public Class ClsProbesWrapper
                 Else
                     ' Pending probe changes are discarded even when no probe was opened for this
                     ' command.
+                    Me.Probes = Me.Pp.Probes
                     Me.CancelChanges()
                 End If
             Next
@@ -248,12 +249,14 @@ Partial Public Class ClsProbesWrapper
                     Me.Probes = Me.Pp.Probes
                     Dim probe As probe = Me.Pp.Probes.Item(wLoadCommand.FileName)
                     cWrappedProbes.wTips = cWrappedProbes.GetWrappedTips(probe.Tips, pStatusBarInfo)
+                    cWrappedTipList.Add(cWrappedProbes)
 
                     ReleaseProbeObject(probe)
 
                     CancelChanges()
                     cArm.Remove()
                 Else
+                    Me.Probes = Me.Pp.Probes
                     CancelChanges()
                 End If
             Next
@@ -266,7 +269,11 @@ Partial Public Class ClsProbesWrapper
     End Function
     Public Overrides Function ToString() As String
         ' Probes.Count is an Integer and is converted implicitly to its decimal text.
-        Return Me.Probes.Count
+        Try
+            Return Me.Probes.Count
+        Catch ex As Exception
+            Return MyBase.ToString()
+        End Try
     End Function
 
     ''' <summary>
