@@ -41,7 +41,7 @@ Public Class ClsWrapperCadHandle
   End Property
 
   Public Overrides Function ToString() As String
-    Return $"({PartInstanceId},{SubCadId},{CadSequence},{Collection},{Collection})"
+    Return $"({PartInstanceId},{SubCadId},{CadSequence},{Collection})"
   End Function
 
 
