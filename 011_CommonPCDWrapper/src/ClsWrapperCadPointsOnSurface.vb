@@ -34,6 +34,7 @@ Public Class ClsWrapperCadPointsOnSurface
     Private ReadAreas As List(Of ClsReadArea)
 
     Private iCount As Integer
+    Private ThreadException As Exception
     Private PolyLineID As String
     Dim _DoWorkEventArgs As New DoWorkEventArgs(Me)
 
@@ -157,19 +158,23 @@ Public Class ClsWrapperCadPointsOnSurface
         Dim rz = 0
         ra = _ThreadWorkObject.ReadArea.StartIndex
         rz = _ThreadWorkObject.ReadArea.EndIndex
-        For j = ra To rz
-            iCount += 1
-            ' Item resolves to this class's Item, which reads the native collection, not the
-            ' wrapped items.
-            Dim nativPoint As CadPointOnSurface = Me.Item(j)
-            Dim point = New ClsWrapperCadPointOnSurface(nativPoint) With {
-                    .ID = $"{PolyLineID}_{j}",
-                    .CadPolyLineOnSurfaceID = PolyLineID
-                }
-            ' The observable collection is not touched here; items are added in the completion
-            ' handler.
-            CADPointList.Add(point)
-        Next
+        Try
+            For j = ra To rz
+                iCount += 1
+                ' Item resolves to this class's Item, which reads the native collection, not the
+                ' wrapped items.
+                Dim nativPoint As CadPointOnSurface = Me.Item(j)
+                Dim point = New ClsWrapperCadPointOnSurface(nativPoint) With {
+                        .ID = $"{PolyLineID}_{j}",
+                        .CadPolyLineOnSurfaceID = PolyLineID
+                    }
+                ' The observable collection is not touched here; items are added in the completion
+                ' handler.
+                CADPointList.Add(point)
+            Next
+        Catch ex As Exception
+            Interlocked.CompareExchange(ThreadException, ex, Nothing)
+        End Try
 
 
     End Sub
@@ -200,6 +205,9 @@ Public Class ClsWrapperCadPointsOnSurface
             For Each _Thread In ThreadsList
                 _Thread.Join()
             Next
+            If ThreadException IsNot Nothing Then
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ThreadException).Throw()
+            End If
 
         Catch ex As System.Exception
             ' Exceptions caught here do not reach e.Error in the completion handler.
