@@ -69,7 +69,7 @@ Public Sub New(_XYZ As PCDLRN.PointData)
   End Property
 
   Public Overrides Function ToString() As String
-    Return $"XYZ ({X,10:0.0000},{Y,10:0.0000},{Z,10:0.0000}))"
+    Return $"XYZ ({X,10:0.0000},{Y,10:0.0000},{Z,10:0.0000})"
   End Function
 
   Public Function ToPcdPointData() As PCDLRN.PointData
@@ -131,6 +131,6 @@ Public Class Vector
   End Sub
 
   Public Overrides Function ToString() As String
-    Return $"IJK ({IJK.I,10:0.0000000},{IJK.J,10:0.0000000},{IJK.K,10:0.0000000}))"
+    Return $"IJK ({IJK.I,10:0.0000000},{IJK.J,10:0.0000000},{IJK.K,10:0.0000000})"
   End Function
 End Class
