@@ -99,10 +99,11 @@ Imports System.Windows.Forms
 	''' </summary>
 	Public Sub XMLSerialize(ByVal Dateiname As String)
 		Dim x As XmlSerializer = New XmlSerializer(GetType(Settings))
-		Dim sw As New StreamWriter(Dateiname)
-		x.Serialize(sw, Me)
-		sw.Flush()
-		sw.Close()
+		Using sw As New StreamWriter(Dateiname)
+			x.Serialize(sw, Me)
+			sw.Flush()
+			sw.Close()
+		End Using
 	End Sub
 	''' <summary>
 	''' Always returns a Settings object. An empty name gives defaults, and a missing file is
@@ -142,8 +143,8 @@ Imports System.Windows.Forms
 			' RetValue still holds defaults here, so those defaults overwrite the file that
 			' could not be read.
 			Try
-				sr.Close()
-				fi.Delete()
+				If sr IsNot Nothing Then sr.Close()
+				If fi IsNot Nothing Then fi.Delete()
 				RetValue.XMLSerialize(Dateiname)
 			Catch ex1 As Exception
 				MessageBox.Show(String.Format("{0}{1}{1}{2}",
