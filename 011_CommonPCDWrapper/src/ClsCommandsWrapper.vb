@@ -997,7 +997,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' the result becomes FEHLER and the method returns False. Example: with 9000 commands,
             ' 8990 entries means ten indices were never read.
             If UidDictionary.Count <> Cmds.Count Then
-                Stop
+                If Debugger.IsAttached Then Stop
                 Trace.WriteLine("UidDictionary.Count " & UidDictionary.Count & " <> Cmds.Count " & Cmds.Count)
                 _DoWorkEventArgs.Result = ENUM_MESSPROGRAMME_EINLESEN.FEHLER
                 ReadAllCommandsFromMultipleThreads = False

@@ -687,7 +687,7 @@ Public Class StarterViewModel
         Dim ConstFullMethodName As String = String.Format("{0} - {1}", ConstClassName, ConstMethodName)
         Try
             Trace.WriteLine(ConstFullMethodName)
-            Debugger.Break()
+            If Debugger.IsAttached Then Debugger.Break()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ConstFullMethodName, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         End Try
