@@ -54,6 +54,8 @@ Public Class CommonMathTests
         Assert.Equal(45, V3.WinkelZwischen(New Vektor3(1, 0, 0), New Vektor3(1, 1, 0)), 9)
         ' A zero vector gives 0 rather than NaN.
         Assert.Equal(0, V3.WinkelZwischen(New Vektor3(0, 0, 0), New Vektor3(1, 0, 0)))
+        ' Opposite vectors whose cosine rounds to just below -1 still give 180.
+        Assert.Equal(180, V3.WinkelZwischen(New Vektor3(0.1, 0.1, 0.3), New Vektor3(-0.1, -0.1, -0.3)), 9)
 
         ' Each quadrant and both Y half-axes; Z plays no part.
         Dim expected = {45.0, 135.0, -135.0, -90.0, 180.0}
