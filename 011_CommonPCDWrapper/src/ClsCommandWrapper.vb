@@ -501,7 +501,7 @@ Public Class ClsCommandWrapper
 
         ' The order of preference is the Uid's text, then the ID, then the command type name.
         If Uid IsNot Nothing Then
-            Return CStr(Uid.ToString)
+            Return Uid.ToString
         ElseIf Not String.IsNullOrEmpty(ID) Then
             Return String.Format(CultureInfo.CurrentCulture, "{0}", ID)
         Else
