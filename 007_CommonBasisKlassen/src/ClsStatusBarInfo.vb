@@ -264,10 +264,6 @@ Public Class ClsStatusBarInfo
             Dim _1_Prozent As Integer = (_MaxIndex / 100)
             If _CurIndex Mod _1_Prozent = 0 OrElse _CurIndex = 1 OrElse _CurIndex = _MaxIndex Then
                 _AsyncWorker.ReportProgress(_CurIndex, Me)
-                Exit Sub
-            End If
-            If _CurIndex = _MaxIndex Then
-                _AsyncWorker.ReportProgress(_CurIndex, Me)
             End If
         Catch ex As Exception
             System.Windows.MessageBox.Show(ex.Message, _Ident, Windows.MessageBoxButton.OK, Windows.MessageBoxImage.Exclamation)
@@ -292,10 +288,6 @@ Public Class ClsStatusBarInfo
             ' Without the flag, any Text the caller set stays unchanged.
             If _IsUpdateText = True Then
                 Me.Text = String.Format("{0} %", Me.Value)
-            End If
-            If _Index = _MaxIndex Then
-                _AsyncWorker.ReportProgress(Me.Value, Me)
-                Return Value
             End If
             If _MaxIndex < ConstUpdateInterval OrElse _Index = _MaxIndex Then
                 _AsyncWorker.ReportProgress(Me.Value, Me)
