@@ -30,6 +30,8 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
 
     'Counter für die Anzahl gelesener commands. Werden innerhalb der threads inkrementiert.
     Private iCount As Integer
+    ''' <summary>Guards the sorted lists and dictionaries that the sorting threads fill at the same time</summary>
+    Private ReadOnly SortLock As New Object
 
     ''' <summary>
     ''' Das ViewModel stellt Translations bereit von CSV-Dateien, die eingelesen wurden.
@@ -626,7 +628,7 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
 
 
         ' Reading must succeed before wrapping starts. The method returns True only when the read
-        ' phase succeeded and wrapping ran without an exception.
+        ' phase and the wrapping phase both succeeded.
         Dim sMsg As String
         Dim iAnz As Integer
         Dim oStartAt As Date
@@ -666,7 +668,9 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
                 Exit Try
             End If
 
-            CreateWrappedCommandsFromMultipleThreads(_AsyncWorker, _DoWorkEventArgs, iAnz, WCommandsPCD)
+            If Not CreateWrappedCommandsFromMultipleThreads(_AsyncWorker, _DoWorkEventArgs, iAnz, WCommandsPCD) Then
+                Exit Try
+            End If
 
             CreateInstance = True
 
@@ -726,6 +730,10 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             ' wait.
             For Each oThread In ThreadsList
                 oThread.Join()
+            Next
+            ' The threads add their areas side by side, so each list is put back into program order.
+            For Each oList In {FeatureListWrapped, FeatureWithIDListWrapped, ESFFeatureListWrapped, WorkplaneListWrapped, LabelListWrapped}
+                oList.Sort(Function(a, b) a.I.CompareTo(b.I))
             Next
             Trace.WriteLine("Main thread: Total time to process " & NameOf(ThreadWorkSortInLists) & " from " & NumThreads & " threads = " & DateHelper.GetFormattedTimeSpan(oStartAt))
 
@@ -1167,19 +1175,21 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             oStartAt = Now
 
             'Die gefundenen Commands in die verschiedenen Listen eintragen
-            If x.IsFeature OrElse x.IsESF Then
-                FeatureListWrapped.Add(x)
-                If x.IsCommandHasID Then
-                    FeatureWithIDListWrapped.Add(x)
+            SyncLock SortLock
+                If x.IsFeature OrElse x.IsESF Then
+                    FeatureListWrapped.Add(x)
+                    If x.IsCommandHasID Then
+                        FeatureWithIDListWrapped.Add(x)
+                    End If
+                    If x.IsESF Then
+                        ESFFeatureListWrapped.Add(x)
+                    End If
+                ElseIf x.Type = OBTYPE.POWORKP Then
+                    WorkplaneListWrapped.Add(x)
+                ElseIf x.Type = OBTYPE.LABEL Then
+                    LabelListWrapped.Add(x)
                 End If
-                If x.IsESF Then
-                    ESFFeatureListWrapped.Add(x)
-                End If
-            ElseIf x.Type = OBTYPE.POWORKP Then
-                WorkplaneListWrapped.Add(x)
-            ElseIf x.Type = OBTYPE.LABEL Then
-                LabelListWrapped.Add(x)
-            End If
+            End SyncLock
 
             SortInLists = True
         Catch ex As Exception
@@ -1213,19 +1223,21 @@ Public Class ClsCommandsWrapper : Inherits ObservableCollection(Of ClsCommandWra
             oCmd = CType(_DictionaryEntry.Value, ClsUID).WrappedCmd
 
             'Die gefundenen Commands in die verschiedenen Dictionaries eintragen
-            If oCmd.IsFeature OrElse oCmd.IsESF Then
-                SortedFeaturesAndESFUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
-                If oCmd.IsCommandHasID Then
-                    SortedFeaturesAndESFWithIDUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
+            SyncLock SortLock
+                If oCmd.IsFeature OrElse oCmd.IsESF Then
+                    SortedFeaturesAndESFUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
+                    If oCmd.IsCommandHasID Then
+                        SortedFeaturesAndESFWithIDUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
+                    End If
+                    If oCmd.IsESF Then
+                        SortedESFUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
+                    End If
+                ElseIf oCmd.Type = OBTYPE.POWORKP Then
+                    SortedWorkplaneUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
+                ElseIf oCmd.Type = OBTYPE.LABEL Then
+                    SortedLabelUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
                 End If
-                If oCmd.IsESF Then
-                    SortedESFUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
-                End If
-            ElseIf oCmd.Type = OBTYPE.POWORKP Then
-                SortedWorkplaneUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
-            ElseIf oCmd.Type = OBTYPE.LABEL Then
-                SortedLabelUidDictionary.Add(CInt(_DictionaryEntry.Key), CType(_DictionaryEntry.Value, ClsUID))
-            End If
+            End SyncLock
 
             SortInUidDictionaries = True
         Catch ex As Exception
