@@ -124,9 +124,9 @@ Public Class ClsPPsWrapper
             ' Name des aktiven Messprogramms ermitteln
             Dim _PPFullName As String = _MeasurementRoutines.Parent.ActivePartProgram.FullName
 
-            ' The list is replaced on each call, while the bindable collection is only appended
-            ' to.
+            ' The list and the bindable collection are both rebuilt on each call.
             Me.WrappedPPList = New List(Of ClsPPWrapper)
+            Me.Clear()
             For i = 1 To _MeasurementRoutines.Count
                 Dim _PP = _MeasurementRoutines.Item(i)
 
@@ -146,6 +146,7 @@ Public Class ClsPPsWrapper
 
             ' Instanz des aktuell aktiven Messprogramms
             Me.ActiveMessprogrammWrapper = Me.Where(Function(x) String.Equals(x.FullName, _PPFullName)).SingleOrDefault
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, _FN, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         End Try
@@ -169,9 +170,10 @@ Public Class ClsPPsWrapper
             If NameorNum.GetType Is GetType(ClsPPWrapper) Then
                 Dim _PtPr As ClsPPWrapper = TryCast(NameorNum, ClsPPWrapper)
                 ' The program is closed before the wrapper is dropped, so a failing Close leaves
-                ' the wrapper in the list.
+                ' the wrapper in the list and in the bindable collection.
                 _PtPr.PP.Close()
                 Me.WrappedPPList.Remove(_PtPr)
+                MyBase.Remove(_PtPr)
             End If
 
             Return True
@@ -202,6 +204,7 @@ Public Class ClsPPsWrapper
         ' This constructor overload takes no parent, so the back-reference is set here.
         _PPWrapper.WParent = Me
         Me.WrappedPPList.Add(_PPWrapper)
+        Me.Add(_PPWrapper)
 
         Return _Pp
 
