@@ -81,9 +81,8 @@ Public Class ClsTipWrapper
     <DisplayName("")>
     Public Property IsCalibrated As Boolean
         Get
-            ' Switches the calling thread to en-US so TryParse reads US month/day order. The
-            ' setting stays on the thread after the getter returns.
-            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+            ' TryParse reads US month/day order, whatever the culture of the calling thread.
+            Dim usCulture As New System.Globalization.CultureInfo("en-US")
             ' "Unknown" is the marker that ResetTip writes; the comparison is case-sensitive.
             ' Anything else counts as calibrated only if both the date and the time string parse.
             ' Empty or Nothing fails to parse and yields False.
@@ -92,10 +91,10 @@ Public Class ClsTipWrapper
             Else
                 Dim resDate As Date
 
-                Dim bDate = Date.TryParse(wDate, resDate)
+                Dim bDate = Date.TryParse(wDate, usCulture, System.Globalization.DateTimeStyles.None, resDate)
                 ' resDate is overwritten and never read; only the two success flags decide the
                 ' result.
-                Dim bTime = Date.TryParse(wTime, resDate)
+                Dim bTime = Date.TryParse(wTime, usCulture, System.Globalization.DateTimeStyles.None, resDate)
                 If bDate AndAlso bTime Then
                     Return True
                 Else
@@ -457,7 +456,6 @@ Public Class ClsTipWrapper
                 Return False
             End If
 
-            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
             Dim usDateTimeFormat As System.Globalization.DateTimeFormatInfo = New System.Globalization.DateTimeFormatInfo()
             Dim dateNow As System.DateTime = System.DateTime.Now
             usDateTimeFormat.ShortDatePattern = "MM/dd/yy"

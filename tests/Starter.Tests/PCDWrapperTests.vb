@@ -85,8 +85,11 @@ Public Class PCDWrapperTests
     Public Sub ATipIsCalibratedOnlyWithADateAndATimeThatRead()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
             Dim tip As New ClsTipWrapper With {.wDate = "02/15/24", .wTime = "14:30:05"}
             Assert.True(tip.IsCalibrated)
+            ' Reading the state leaves the user's culture alone.
+            Assert.Equal("de-DE", Threading.Thread.CurrentThread.CurrentCulture.Name)
             ' ResetTip's marker.
             tip.wTime = "Unknown"
             Assert.False(tip.IsCalibrated)
@@ -95,7 +98,6 @@ Public Class PCDWrapperTests
             ' Never calibrated.
             Assert.False(New ClsTipWrapper().IsCalibrated)
         Finally
-            ' IsCalibrated leaves the thread in US culture.
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
     End Sub
