@@ -257,11 +257,11 @@ Public Class MessageListener
                                                                         ' throws if two are open, and the Catch below shows
                                                                         ' the error.
                                                                         Dim dlg As ColorPickerWindow = Application.Current.Windows.OfType(Of ColorPickerWindow).SingleOrDefault()
+                                                                        ' Setting DialogResult closes the modal picker, so
+                                                                        ' its ShowDialog returns True.
                                                                         If dlg IsNot Nothing Then
-                                                                            dlg.Close()
+                                                                            dlg.DialogResult = True
                                                                         End If
-                                                                        ' The result is recorded on this message only. The
-                                                                        ' picker window's own DialogResult is not set.
                                                                         msg.DialogResult = True
                                                                     Catch ex As Exception
                                                                         MessageBox.Show(ex.Message, MethodenName, MessageBoxButton.OK, MessageBoxImage.Exclamation)
