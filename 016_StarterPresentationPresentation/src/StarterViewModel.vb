@@ -811,7 +811,6 @@ Public Class StarterViewModel
 
             Dim newList As MTObservableCollection(Of PCDVersionView)
             newList = GetPCDVersionViewList()
-            SelectedPCDVersionView = newList.FirstOrDefault
 
             ' The collection is cleared and refilled in place rather than replaced.
             ' PCDVersionListCollectionView wraps this same instance since the constructor, and
@@ -822,6 +821,8 @@ Public Class StarterViewModel
             For Each versionView As PCDVersionView In newList
                 PCDVersionViewList.Add(versionView)
             Next
+            ' Selected once listed, so the stored index is its place in the list.
+            SelectedPCDVersionView = newList.FirstOrDefault
             PCDVersionListCollectionView.Refresh()
             WeakReferenceMessenger.Default.Send(setCursorDefault)
         Catch ex As Exception
@@ -1507,9 +1508,12 @@ Public Class StarterViewModel
                     Try
                         Dim index As Integer = PCDVersionViewList.IndexOf(SelectedPCDVersionView)
                         PCDVersionViewList.Remove(SelectedPCDVersionView)
-                        ' The entry before the removed one becomes selected.
+                        ' The entry before the removed one becomes selected, or the new first
+                        ' entry (Nothing in an empty list) when the first was removed.
                         If index > 0 Then
                             SelectedPCDVersionView = PCDVersionViewList(index - 1)
+                        ElseIf index = 0 Then
+                            SelectedPCDVersionView = PCDVersionViewList.FirstOrDefault
                         End If
                         PCDVersionListCollectionView.Refresh()
                         ' The removed entry can no longer block OK, so validity is reset.
